@@ -18,8 +18,8 @@ Public Class Form1
             TextBox8.Text = "" & OpenFileDialog1.FileName     'file path is assigned to TextBox8
             Dim InDir As String = TextBox8.Text
             Dim lenfile As Integer
-            ' The dialog returns a full path, so a backslash is always found here.
-            lenfile = InDir.LastIndexOf("\")
+            ' The dialog returns a full path, so a directory separator is always found here.
+            lenfile = InDir.LastIndexOf(System.IO.Path.DirectorySeparatorChar)
             If (CheckBox1.Checked = True) Then          'if CheckBox1 is checked, raw data path is assigned to TextBox7.
                 TextBox7.Text = "" & InDir.Substring(0, lenfile)
                 TextBox7.ReadOnly = True
@@ -39,7 +39,7 @@ Public Class Form1
         If (CheckBox1.Checked = True) Then      'raw data path is assigned in textbox7. 
             Dim InDir As String = TextBox8.Text
             Dim lenfile As Integer
-            lenfile = InDir.LastIndexOf("\")
+            lenfile = InDir.LastIndexOf(System.IO.Path.DirectorySeparatorChar)
             ' TextBox8 can be typed into or left empty, so LastIndexOf may return -1, and
             ' Substring would throw on it.
             If (lenfile > 0) Then
