@@ -139,8 +139,9 @@ Public Class Form2
 
         Else
             ' Row 0 must stay first after sorting, since its cells are read below as file name
-            ' labels. The blank new row stays last.
-            DataGridView1.Sort(DataGridView1.Columns(Num_Col), System.ComponentModel.ListSortDirection.Ascending)
+            ' labels: it has no energy, and the comparer puts an empty value before any number.
+            ' The blank new row stays last.
+            DataGridView1.Sort(New EnergyComparer(Num_Col))
 
 
             Form1.ProgressBar1.Value = 20
@@ -264,4 +265,21 @@ Public Class Form2
         End If
 
     End Sub
+
+    ''' <summary>
+    ''' Orders the grid rows by the energy column as numbers, the same under Mono as on .NET.
+    ''' </summary>
+    Private Class EnergyComparer
+        Implements System.Collections.IComparer
+        Private ReadOnly EnergyCol As Integer
+
+        Public Sub New(ByVal EnergyCol As Integer)
+            Me.EnergyCol = EnergyCol
+        End Sub
+
+        Public Function Compare(ByVal x As Object, ByVal y As Object) As Integer Implements System.Collections.IComparer.Compare
+            Return System.Collections.Comparer.Default.Compare(CType(x, DataGridViewRow).Cells(EnergyCol).Value, _
+                                                               CType(y, DataGridViewRow).Cells(EnergyCol).Value)
+        End Function
+    End Class
 End Class
