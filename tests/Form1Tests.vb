@@ -1,15 +1,9 @@
 Public Class Form1Tests
     Inherits FormTest
 
-    Private Function RawFile() As String
-        Dim raw As String = Path.Combine(Dir, "raw.csv")
-        File.WriteAllText(raw, ",a" & vbLf & "100,1.0" & vbLf)
-        Return raw
-    End Function
-
     <Fact>
     Sub OpenRawDataFillsPathFolderAndNameAndCancelClearsThePath()
-        Dim raw As String = RawFile()
+        Dim raw As String = RawFile(",a", "100,1.0")
         Assert.Equal({"FILE SELECTION"}, Run(AddressOf Form1.Button3.PerformClick, raw))
         Assert.Equal(raw, Form1.TextBox8.Text)
         Assert.Equal(Dir, Form1.TextBox7.Text)
@@ -31,7 +25,7 @@ Public Class Form1Tests
         Assert.Equal(chosen, Form1.TextBox7.Text)
         Assert.False(Form1.TextBox7.ReadOnly)
 
-        Form1.TextBox8.Text = RawFile()
+        Form1.TextBox8.Text = RawFile(",a", "100,1.0")
         Form1.CheckBox1.Checked = True
         Assert.Equal(Dir, Form1.TextBox7.Text)
         Assert.True(Form1.TextBox7.ReadOnly)
@@ -39,7 +33,7 @@ Public Class Form1Tests
 
     <Fact>
     Sub NewFolderNameIsTheRawFileNameOrTyped()
-        Form1.TextBox8.Text = RawFile()
+        Form1.TextBox8.Text = RawFile(",a", "100,1.0")
         Form1.CheckBox2.Checked = False
         Assert.False(Form1.TextBox1.ReadOnly)
         Form1.CheckBox2.Checked = True
@@ -96,7 +90,7 @@ Public Class Form1Tests
         Assert.Equal({"CONFIRMATION"}, Run(AddressOf Form1.Button1.PerformClick))
         Assert.Same(Form1.TextBox8, Form1.ActiveControl)
 
-        Form1.TextBox8.Text = RawFile()
+        Form1.TextBox8.Text = RawFile(",a", "100,1.0")
         Form1.TextBox7.Text = Dir
         Form1.TextBox1.Text = "out"
         Form1.CheckBox3.Checked = False

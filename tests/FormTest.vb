@@ -12,7 +12,6 @@ Public MustInherit Class FormTest
     Protected ReadOnly Dir As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))).FullName
 
     Protected Sub New()
-        DXAFS_FileDivider.My.MyProject.Forms.Form1 = Nothing
         Form1 = DXAFS_FileDivider.My.MyProject.Forms.Form1
         Form1.Show()
         Application.DoEvents()
@@ -22,6 +21,15 @@ Public MustInherit Class FormTest
         DXAFS_FileDivider.My.MyProject.Forms.Form1 = Nothing
         Directory.Delete(Dir, True)
     End Sub
+
+    ''' <summary>
+    ''' Writes the lines as raw.csv in the test's folder and returns its path.
+    ''' </summary>
+    Protected Function RawFile(ParamArray lines As String()) As String
+        Dim raw As String = Path.Combine(Dir, "raw.csv")
+        File.WriteAllLines(raw, lines)
+        Return raw
+    End Function
 
     ''' <summary>
     ''' Runs the action, such as a click, and returns the titles of the modal windows it opened.

@@ -5,9 +5,7 @@ Public Class GoTests
     Inherits FormTest
 
     Private Function Go(ParamArray lines As String()) As List(Of String)
-        Dim raw As String = Path.Combine(Dir, "raw.csv")
-        File.WriteAllLines(raw, lines)
-        Form1.TextBox8.Text = raw
+        Form1.TextBox8.Text = RawFile(lines)
         Form1.TextBox7.Text = Dir
         Form1.TextBox1.Text = "raw"
         Return Run(AddressOf Form1.Button1.PerformClick)
