@@ -280,7 +280,8 @@ Public Class Form1
         End If
 
         ' A linear file splits into four fields with the last one empty, and a quadratic file into
-        ' four filled fields. Type 1 needs at least three fields and type 2 needs at least four.
+        ' four filled fields. Type 1 needs at least three fields and type 2 needs at least four,
+        ' and a file with fewer is reported as unreadable.
         Dim readText() As String = str_input.Split(","c)
 
         Dim Type1 As Integer
@@ -295,7 +296,7 @@ Public Class Form1
         End Try
 
 
-        If (Type1 = 1) Then
+        If (Type1 = 1 And readText.Length >= 3) Then
             RadioButton3.Checked = True
             TextBox2.Text = Trim(readText(1))
             TextBox3.Text = Trim(readText(2))
@@ -303,7 +304,7 @@ Public Class Form1
             TextBox4.Text = ""
             TextBox5.Text = ""
             TextBox6.Text = ""
-        ElseIf (Type1 = 2) Then
+        ElseIf (Type1 = 2 And readText.Length >= 4) Then
             RadioButton4.Checked = True
 
             TextBox2.Text = ""

@@ -98,9 +98,16 @@ Public Class Form2
 
             FileNo = DataGridView1.Rows.Add()
 
-            For j As Integer = 0 To Num_Col - 1
-                DataGridView1(j, FileNo).Value = Data(j)
-            Next
+            Try
+                For j As Integer = 0 To Num_Col - 1
+                    DataGridView1(j, FileNo).Value = Data(j)
+                Next
+            Catch ex As IndexOutOfRangeException
+                ' A line with fewer fields than the first still ends the load, but the raw file
+                ' is not left open.
+                sr.Close()
+                Throw
+            End Try
 
             ' A line with an empty first field gets no energy value, and the label row depends on
             ' this.
@@ -189,8 +196,8 @@ Public Class Form2
 
 
                 If MakeEx3 = True Then
-                    ' Append mode keeps the header written above. The CSV gets no header first, so
-                    ' an existing CSV of the same name has the new rows added to its end.
+                    ' Append mode keeps the header written above. The CSV has no header, so it is
+                    ' opened anew and replaces an existing CSV of the same name.
                     SW_Ex3 = New System.IO.StreamWriter((NewFilePathinNewFolder & "\" & Ex3FileName), True, System.Text.Encoding.Default)
                 End If
 
@@ -200,7 +207,7 @@ Public Class Form2
                 End If
 
                 If MakeCSV = True Then
-                    SW_CSV = New System.IO.StreamWriter((NewFilePathinNewFolder & "\" & CSVFileName), True, System.Text.Encoding.Default)
+                    SW_CSV = New System.IO.StreamWriter((NewFilePathinNewFolder & "\" & CSVFileName), False, System.Text.Encoding.Default)
                 End If
 
 

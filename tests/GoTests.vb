@@ -34,6 +34,10 @@ Public Class GoTests
             Assert.Equal({"   300    " & y & ".0", "   302    " & y & ".1", "   304    " & y & ".2"}, File.ReadAllLines(stem & ".athena").Skip(2))
             Assert.Equal({"300," & y & ".0", "302," & y & ".1", "304," & y & ".2"}, File.ReadAllLines(stem & ".csv"))
         Next
+
+        ' Go again into the same folder replaces the CSV rather than adding to it.
+        Assert.Equal({"Completed"}, Go(Raw))
+        Assert.Equal(3, File.ReadAllLines(Path.Combine(Dir, "raw", "raw_a", "raw_a.csv")).Length)
     End Sub
 
     <Fact>
