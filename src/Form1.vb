@@ -6,8 +6,8 @@ Public Class Form1
         ProgressBar1.Value = 0
     End Sub
 
-    'A9 Open a raw data
-    Private Sub Button3_Click_1(sender As System.Object, e As System.EventArgs) Handles Button3.Click
+    'Open a raw data
+    Private Sub Button3_Click(sender As System.Object, e As System.EventArgs) Handles Button3.Click
         With OpenFileDialog1   'set the parameters 
             .Title = "FILE SELECTION"
             .CheckFileExists = True
@@ -15,17 +15,17 @@ Public Class Form1
         End With
         Dim result As DialogResult = OpenFileDialog1.ShowDialog()   'open a dialogbox, save in result. 
         If (result = System.Windows.Forms.DialogResult.OK) Then
-            TextBox8.Text = "" & OpenFileDialog1.FileName     'file path is assigned to TextBox8
+            TextBox8.Text = OpenFileDialog1.FileName     'file path is assigned to TextBox8
             Dim InDir As String = TextBox8.Text
             Dim lenfile As Integer
             ' The dialog returns a full path, so a directory separator is always found here.
             lenfile = InDir.LastIndexOf(System.IO.Path.DirectorySeparatorChar)
             If (CheckBox1.Checked = True) Then          'if CheckBox1 is checked, raw data path is assigned to TextBox7.
-                TextBox7.Text = "" & InDir.Substring(0, lenfile)
+                TextBox7.Text = InDir.Substring(0, lenfile)
                 TextBox7.ReadOnly = True
             End If
             If (CheckBox2.Checked = True) Then          'if CheckBox2 is checked, file name of raw data is assigned to TextBox1. 
-                TextBox1.Text = "" & System.IO.Path.GetFileNameWithoutExtension(InDir)
+                TextBox1.Text = System.IO.Path.GetFileNameWithoutExtension(InDir)
                 TextBox1.ReadOnly = True
             End If
         Else
@@ -43,7 +43,7 @@ Public Class Form1
             ' TextBox8 can be typed into or left empty, so LastIndexOf may return -1, and
             ' Substring would throw on it.
             If (lenfile > 0) Then
-                TextBox7.Text = "" & InDir.Substring(0, lenfile)
+                TextBox7.Text = InDir.Substring(0, lenfile)
             Else
                 TextBox7.Text = ""
             End If
@@ -64,7 +64,7 @@ Public Class Form1
     Private Sub CheckBox2_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles CheckBox2.CheckedChanged
         If (CheckBox2.Checked = True) Then              'raw data file name is assigned in a textbox. 
             ' An empty TextBox8 gives an empty name here, which Go then reports.
-            TextBox1.Text = "" & System.IO.Path.GetFileNameWithoutExtension(TextBox8.Text)
+            TextBox1.Text = System.IO.Path.GetFileNameWithoutExtension(TextBox8.Text)
             TextBox1.ReadOnly = True
         Else
             TextBox1.ReadOnly = False
@@ -220,14 +220,14 @@ Public Class Form1
         SaveFileDialog1.CheckPathExists = True
         SaveFileDialog1.RestoreDirectory = True
         Dim result As DialogResult = SaveFileDialog1.ShowDialog()
-        Dim tex2 As String
+        Dim conditionFile As String
         If (result = System.Windows.Forms.DialogResult.OK) Then
-            tex2 = SaveFileDialog1.FileName
+            conditionFile = SaveFileDialog1.FileName
         Else
             Exit Sub
         End If
         ' This check is case-sensitive, so ".TXT" also warns. The warning does not stop the save.
-        If (Strings.Right(Trim(tex2), 4) <> ".txt") Then
+        If (Strings.Right(Trim(conditionFile), 4) <> ".txt") Then
             MessageBox.Show("file extension error", "File name error", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End If
 
@@ -235,8 +235,6 @@ Public Class Form1
         Dim ch2E1 As String                                 'cordinate value of Energy
         Dim ch2E2 As String
         Dim ch2E3 As String
-        Dim separator(0) As Char
-        separator(0) = ","c                               'coma as character
 
         If (RadioButton3.Checked = True) Then
             Type1 = "1"
@@ -253,10 +251,9 @@ Public Class Form1
         Dim str_output As String
         ' Saved as "type,k1,k2,k3". Linear example: "1,0.5,7000," with an empty last field.
         ' Quadratic example: "2,1E-05,0.5,7000".
-        str_output = Type1 + New String(separator) + ch2E1 + New String(separator) + ch2E2 _
-                       + New String(separator) + ch2E3
+        str_output = Type1 + "," + ch2E1 + "," + ch2E2 + "," + ch2E3
 
-        File.WriteAllText(tex2, str_output)
+        File.WriteAllText(conditionFile, str_output)
 
         message = "The condition has been output in the file. "
         MsgBox(message, vbOKOnly, "Saved")
@@ -270,11 +267,11 @@ Public Class Form1
         OpenFileDialog1.CheckFileExists = True
         OpenFileDialog1.RestoreDirectory = True
         Dim result As DialogResult = OpenFileDialog1.ShowDialog()
-        Dim tex2 As String
+        Dim conditionFile As String
         Dim str_input As String
         If (result = System.Windows.Forms.DialogResult.OK) Then
-            tex2 = OpenFileDialog1.FileName
-            str_input = File.ReadAllText(tex2, System.Text.Encoding.Default)
+            conditionFile = OpenFileDialog1.FileName
+            str_input = File.ReadAllText(conditionFile, System.Text.Encoding.Default)
         Else
             Exit Sub
         End If
