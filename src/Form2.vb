@@ -16,7 +16,7 @@ Public Class Form2
         Dim SeparateChar As Char() = {","c}
         Dim LinearEnergy As Boolean
         Dim MakeDivFolder As Boolean
-        Dim EnergyTxt As String
+        Dim DivFileName As String
         Dim Ex3FileName As String
         Dim AthenaFileName As String
         Dim CSVFileName As String
@@ -37,7 +37,6 @@ Public Class Form2
         Dim Str_Ex3 As String = Nothing
         Dim Str_Athena As String = Nothing
         Dim NewFilePathinNewFolder As String = Nothing
-        Dim CSVText As String = Nothing
 
         RawDataFilePath = Form1.TextBox8.Text
         RawDataFileName = System.IO.Path.GetFileNameWithoutExtension(RawDataFilePath)
@@ -59,8 +58,8 @@ Public Class Form2
         MakeEx3 = Form1.CheckBox3.Checked
         MakeAthena = Form1.CheckBox4.Checked
         MakeCSV = Form1.CheckBox5.Checked
-        Dim ExAbsA0 As String = Form1.ComboBox1.Text
-        Dim ExEdge0 As String = Form1.ComboBox2.Text
+        Dim AbsAtom As String = Form1.ComboBox1.Text
+        Dim Edge As String = Form1.ComboBox2.Text
         ' Encoding.Default reads the file in the system ANSI code page.
         Dim sr As System.IO.StreamReader = New System.IO.StreamReader( _
             RawDataFilePath, System.Text.Encoding.Default)
@@ -83,14 +82,14 @@ Public Class Form2
                 ' column. It is typed Double so the sort is numeric rather than text.
                 For i As Integer = 0 To Num_Col
                     If i = 0 Then
-                        DataGridView1.Columns.Add(CStr("column") + CStr(i), CStr("ch") + CStr(i))
-                        DataGridView1.Columns(i).ValueType = System.Type.GetType("System.String")
+                        DataGridView1.Columns.Add("column" + CStr(i), "ch" + CStr(i))
+                        DataGridView1.Columns(i).ValueType = GetType(String)
                     ElseIf i = Num_Col Then
-                        DataGridView1.Columns.Add(CStr("column") + CStr(i), CStr("E") + CStr(i))
-                        DataGridView1.Columns(i).ValueType = System.Type.GetType("System.Double")
+                        DataGridView1.Columns.Add("column" + CStr(i), "E" + CStr(i))
+                        DataGridView1.Columns(i).ValueType = GetType(Double)
                     Else
-                        DataGridView1.Columns.Add(CStr("column") + CStr(i), CStr("y") + CStr(i))
-                        DataGridView1.Columns(i).ValueType = System.Type.GetType("System.String")
+                        DataGridView1.Columns.Add("column" + CStr(i), "y" + CStr(i))
+                        DataGridView1.Columns(i).ValueType = GetType(String)
                     End If
                 Next
 
@@ -117,9 +116,7 @@ Public Class Form2
                     ' number ends the load here.
                     RawDataExponential = CType(CType(Data(0), Double), String)
                 Catch ex As Exception
-                    Dim msg9 As String
-                    msg9 = "Charactor strings is included in the raw data file. "
-                    MsgBox(msg9, MsgBoxStyle.OkOnly, "Check raw data file")
+                    MsgBox("Charactor strings is included in the raw data file. ", MsgBoxStyle.OkOnly, "Check raw data file")
                     ' The reader is closed before leaving so the raw file is not held open.
                     sr.Close()
                     Me.Close()
@@ -139,9 +136,7 @@ Public Class Form2
         ' read.
         Dim LineNo As Integer = DataGridView1.RowCount
         If LineNo <= 2 Then
-            Dim msg As String
-            msg = "No data in the raw data file"
-            MsgBox(msg, MsgBoxStyle.OkOnly, "Break")
+            MsgBox("No data in the raw data file", MsgBoxStyle.OkOnly, "Break")
             Me.Close()
 
         Else
@@ -172,17 +167,17 @@ Public Class Form2
                 End If
 
                 ' Columns with the same label map to the same file name.
-                EnergyTxt = RawDataFileName & "_" & Trim(DataGridView1(FileNo, 0).Value)
+                DivFileName = RawDataFileName & "_" & Trim(DataGridView1(FileNo, 0).Value)
                 If MakeEx3 = True Then
-                    Ex3FileName = EnergyTxt & ".ex3"
-                    Str_Ex3 = CreateEx3Header(ExAbsA0, ExEdge0)
+                    Ex3FileName = DivFileName & ".ex3"
+                    Str_Ex3 = CreateEx3Header(AbsAtom, Edge)
                     ' WriteAllText replaces any existing file, so the header starts the file and
                     ' the data are appended after it below.
                     System.IO.File.WriteAllText(NewFilePathinNewFolder & "\" & Ex3FileName, Str_Ex3)
                 End If
 
                 If MakeAthena = True Then
-                    AthenaFileName = EnergyTxt & ".athena"
+                    AthenaFileName = DivFileName & ".athena"
                     Str_Athena = CreateAthenaHeader()
                     System.IO.File.WriteAllText(NewFilePathinNewFolder & "\" & AthenaFileName, Str_Athena)
 
@@ -190,8 +185,7 @@ Public Class Form2
                 End If
 
                 If MakeCSV = True Then
-                    CSVFileName = EnergyTxt & ".csv"
-                    CSVText = ""
+                    CSVFileName = DivFileName & ".csv"
                 End If
 
 
@@ -265,9 +259,7 @@ Public Class Form2
             ' The bar is set to 100 only after every file has been written.
             Form1.ProgressBar1.Value = 100
 
-            Dim msg8 As String
-            msg8 = "Raw data has been diveded successfully. "
-            MsgBox(msg8, MsgBoxStyle.OkOnly, "Completed")
+            MsgBox("Raw data has been diveded successfully. ", MsgBoxStyle.OkOnly, "Completed")
             Me.Close()
         End If
 
